@@ -6,8 +6,7 @@ Public Class DataPacket
         Get
             ' The last part keeps the rest unsplit: "a b c" with count 2 gives {"a", "b c"}. With
             ' no arguments the result is one empty string.
-            Dim split As String() = _other.Split(New Char() {" "c}, count)
-            Return split
+            Return _other.Split(New Char() {" "c}, count)
         End Get
     End Property
 
