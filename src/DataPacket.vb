@@ -18,7 +18,7 @@ Public Class DataPacket
             Throw New ArgumentNullException("data")
         End If
         data = data.Trim
-        If data.StartsWith("/") = True Then
+        If data.StartsWith("/") Then
             Dim spacePos As Integer = data.IndexOf(" ")
             If spacePos = -1 Then
                 _Command = data.Substring(1)
